@@ -16,7 +16,7 @@ Partial Public Class frmHelp
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        Me.Dispose()
+        Me.Close()
 
     End Sub
     Private Sub frmHelp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -59,9 +59,9 @@ Partial Public Class frmHelp
                 End If
                 Select Case mintPic
                     Case 1
-                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "TXT\INTRO1.JPG")
+                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "/TXT/INTRO1.JPG")
                     Case 2
-                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "TXT\INTRO2.JPG")
+                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "/TXT/INTRO2.JPG")
                 End Select
                 mintPic += 1
             Case 1
@@ -71,7 +71,7 @@ Partial Public Class frmHelp
                 End If
                 Select Case mintPic
                     Case 1
-                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "TXT\MISSION.JPG")
+                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "/TXT/MISSION.JPG")
                 End Select
                 mintPic += 1
             Case 2
@@ -82,7 +82,7 @@ Partial Public Class frmHelp
                 End If
                 Select Case mintPic
                     Case 1
-                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "TXT\NAVIGATION.JPG")
+                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "/TXT/NAVIGATION.JPG")
                 End Select
                 mintPic += 1
             Case 3 'GUI Items have 6 pictures, then go back to the first item to cycle again
@@ -93,17 +93,17 @@ Partial Public Class frmHelp
                 End If
                 Select Case mintPic
                     Case 1
-                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "TXT\GUI1.JPG")
+                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "/TXT/GUI1.JPG")
                     Case 2
-                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "TXT\GUI2.JPG")
+                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "/TXT/GUI2.JPG")
                     Case 3
-                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "TXT\GUI3.JPG")
+                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "/TXT/GUI3.JPG")
                     Case 4
-                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "TXT\GUI4.JPG")
+                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "/TXT/GUI4.JPG")
                     Case 5
-                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "TXT\GUI5.JPG")
+                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "/TXT/GUI5.JPG")
                     Case 6
-                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "TXT\GUI6.JPG")
+                        picHelp.Image = New Bitmap(AppDomain.CurrentDomain.BaseDirectory & "/TXT/GUI6.JPG")
                 End Select
                 mintPic += 1
         End Select

@@ -28,7 +28,7 @@ Public Class frmInput
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         pstrResponse = "0"
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub lstItem_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstItem.SelectedIndexChanged
@@ -39,7 +39,7 @@ Public Class frmInput
         PROCESSTEXT()
         If mblnOut = True Then
             pstrResponse = txtResponse.Text
-            Me.Dispose()
+            Me.Close()
         Else
             txtResponse.Focus()
         End If
@@ -65,7 +65,7 @@ Public Class frmInput
         End If
         If e.KeyCode = Keys.Escape Then
             pstrResponse = "0"
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
 End Class

@@ -12,7 +12,7 @@ Partial Public Class frmLicense
     End Sub
 
     Private Sub frmLicense_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Call TabulateInfo("\txt\Freeware.rtf")
+        Call TabulateInfo("/TXT/Freeware.rtf")
     End Sub
     Sub TabulateInfo(ByVal strfilename As String)
         rtxtDisplay.Clear()
@@ -23,6 +23,6 @@ Partial Public Class frmLicense
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 End Class

@@ -66,16 +66,16 @@ Partial Public Class frmMain
                     Case 12 'Giant Clam
                         Dim blnOpened As Boolean = False
                         For i As Integer = 1 To 7
-                            ' paintSpecial(6) must still be 0. Setting it to 1 below means the
+                            ' paintSpecial(7) must still be 0. Setting it to 1 below means the
                             ' clam opens only once, even if it sits in more than one slot.
-                            If paintRoomItem(1, 6, i) = 11 AndAlso paintSpecial(6) = 0 Then 'Giant Clam
+                            If paintRoomItem(1, 6, i) = 11 AndAlso paintSpecial(7) = 0 Then 'Giant Clam
                                 rtxtEvent.Text &= "You opened the enormous clamp!" & vbNewLine
                                 rtxtEvent.Text &= "A glistening pearl falls out of the clam and rolls away."
                                 rtxtEvent.Text &= "Goodness, this must be an oyster!"
                                 Dim ps As New SoundPlayer(".\WAV-GENERAL\drop2.wav")
                                 ps.PlaySound()
 
-                                paintSpecial(6) = 1
+                                paintSpecial(7) = 1
                                 ' paintPlayer(3) is the score and paintPlayer(4) the treasure
                                 ' count; the final percentage is worked out from the treasure
                                 ' count.

@@ -313,9 +313,9 @@ Partial Public Class frmMain
 
         ' The pictures are loaded from the PIC folder under the program folder. A missing file
         ' makes the Bitmap constructor throw.
-        Panel3.BackgroundImage = New Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "\PIC\PANEL3-1.JPG") 'on first load
+        Panel3.BackgroundImage = New Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "/PIC/PANEL3-1.JPG") 'on first load
 
-        Me.BackgroundImage = New Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "\PIC\MAINBACK1.JPG") 'on first load
+        Me.BackgroundImage = New Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "/PIC/MAINBACK1.JPG") 'on first load
 
     End Sub
 
@@ -465,9 +465,9 @@ Partial Public Class frmMain
         ' The picture names are built from the level number. For example, level 3 loads
         ' PIC\PANEL3-3.JPG and PIC\MAINBACK3.JPG. A missing file makes the Bitmap constructor
         ' throw.
-        Panel3.BackgroundImage = New Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "\PIC\PANEL3-" & paintPlayer(15) & ".JPG")
+        Panel3.BackgroundImage = New Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "/PIC/PANEL3-" & paintPlayer(15) & ".JPG")
 
-        Me.BackgroundImage = New Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "\PIC\MAINBACK" & paintPlayer(15) & ".JPG")
+        Me.BackgroundImage = New Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "/PIC/MAINBACK" & paintPlayer(15) & ".JPG")
 
     End Sub
 

@@ -367,9 +367,9 @@ Partial Public Class frmMain
         End Select
     End Select
 
-    ' The bird (item 30) is looked for in room slots 1 to 6, in both lit and dark rooms.
+    ' The bird (item 18) is looked for in room slots 1 to 6, in both lit and dark rooms.
     For intcount = 1 To 6
-      If paintRoomItem(paintPlayer(1), paintPlayer(2), intcount) = 30 Then
+      If paintRoomItem(paintPlayer(1), paintPlayer(2), intcount) = 18 Then
         rtxDesc2.Text &= vbCrLf & "You can see a cheerful little bird is singing merrily." & vbCrLf
       End If
     Next

@@ -34,7 +34,7 @@ Partial Public Class frmMain
             ' The decrypted save is written to this fixed path and read back from it. It is
             ' deleted only after the last line has been read.
             .filetosave = "c:\tmpccavel"
-            .password = "<SAVE_FILE_PASSWORD>"
+            .password = "13579246"
         End With
 
         ' Decrypt and Save the File to Filesave
@@ -165,11 +165,11 @@ Partial Public Class frmMain
 
         ' Set the Background Picture of the Panel
         Panel3.BackgroundImage = New bitmap(AppDomain.CurrentDomain.BaseDirectory() & _
-                "\PIC\PANEL3-" & paintPlayer(1) & ".JPG")
+                "/PIC/PANEL3-" & paintPlayer(1) & ".JPG")
 
         ' Set the Background Picture of the Form
         Me.BackgroundImage = New bitmap(AppDomain.CurrentDomain.BaseDirectory() & _
-                "\PIC\MAINBACK" & paintPlayer(1) & ".JPG")
+                "/PIC/MAINBACK" & paintPlayer(1) & ".JPG")
 
         ' Stop Kinetic Energy
         rtxtEvent.Text = ""

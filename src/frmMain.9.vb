@@ -82,7 +82,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        Dim filename As String = "C:\ccavtmp"
+        Dim filename As String = "c:\ccavtmp"
         ' The writer and stream are closed before cryptIt, so the whole text is flushed to disk
         ' when crypt opens the file.
         Dim fs As FileStream = New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write, FileShare.None)
@@ -219,7 +219,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        Dim filename As String = "C:\ccavtmp"
+        Dim filename As String = "c:\ccavtmp"
         ' FileMode.Create truncates any earlier temp file, so no older, longer text is left behind
         ' it.
         Dim fs As FileStream = New FileStream(filename, FileMode.Create, FileAccess.Write, FileShare.None)
@@ -389,6 +389,18 @@ Partial Public Class frmMain
     Private Sub btnOpt3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpt3.Click
         pintMove = pintMove + 1
         pintOption = 3
+        OPTIONRESPONSE()
+    End Sub
+
+    Private Sub btnOpt4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpt4.Click
+        pintMove = pintMove + 1
+        pintOption = 4
+        OPTIONRESPONSE()
+    End Sub
+
+    Private Sub btnOpt5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpt5.Click
+        pintMove = pintMove + 1
+        pintOption = 5
         OPTIONRESPONSE()
     End Sub
 #End Region

@@ -13,17 +13,17 @@ Public Class frmSay
 	End Sub
 	Private Sub btnSay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSay.Click
 		PROCESSTEXT()
-		Me.Dispose()
+		Me.Close()
 	End Sub
 	
 	Private Sub txtSay_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSay.KeyUp
 		If e.KeyCode = Keys.Escape Then
 			' Escape closes without clearing pstrResponse, unlike Cancel.
-			Me.Dispose()
+			Me.Close()
 		End If
 		If e.KeyCode = Keys.Enter Then
 			PROCESSTEXT()
-			Me.Dispose()
+			Me.Close()
 		End If
 	End Sub
 	
@@ -211,6 +211,6 @@ Public Class frmSay
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
 		'Cancel the say command...
         pstrResponse = ""
-		Me.Dispose()
+		Me.Close()
 	End Sub
 End Class
