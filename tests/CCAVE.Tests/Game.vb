@@ -18,9 +18,7 @@ Public Module Game
     End Sub
 
     Public Sub Press(ByVal m As Form, ByVal button As String)
-        Dim sw = Diagnostics.Stopwatch.StartNew()
         Ui.Find(Of Button)(m, button).PerformClick()
-        Console.WriteLine("PRESS " & button & " " & sw.ElapsedMilliseconds & " len=" & m.Controls.Find("rtxtEvent", True)(0).Text.Length)
     End Sub
 
     ''' <summary>Moves one step: "N", "S", "E" or "W".</summary>

@@ -44,7 +44,7 @@ Public Module Ui
                           done.Set()
                       End Try
                   End Sub)
-        If Not done.Wait(TimeSpan.FromSeconds(300)) Then Throw New TimeoutException("UI test hung; dialogs: " & String.Join(", ", Seen))
+        If Not done.Wait(TimeSpan.FromSeconds(120)) Then Throw New TimeoutException("UI test hung; dialogs: " & String.Join(", ", Seen))
         If failure IsNot Nothing Then Throw New Exception(failure.Message & " [dialogs: " & String.Join(", ", Seen) & "]", failure)
     End Sub
 
@@ -73,7 +73,8 @@ Public Module Ui
                     Seen.Add("UNANSWERED")
                     frm.Dispose()
                 Else
-                    mAnswers.Dequeue()(frm)
+                    Dim handler = mAnswers.Dequeue()
+                    frm.BeginInvoke(Sub() handler(frm))
                 End If
                 Exit For
             End If
