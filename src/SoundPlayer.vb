@@ -1,8 +1,9 @@
 Imports System.IO
 
 ''' <summary>
-''' Plays a sound file through System.Media.SoundPlayer. The path is taken relative to the
-''' working folder. A file that is absent or cannot be played is skipped, so play goes on.
+''' Plays a sound file through System.Media.SoundPlayer on a thread of its own, so play goes on
+''' while it sounds. The path is taken relative to the working folder. A file that is absent or
+''' cannot be played is skipped.
 ''' </summary>
 Public Class SoundPlayer
     Private mstrPath As String
@@ -15,10 +16,16 @@ Public Class SoundPlayer
         If Not File.Exists(mstrPath) Then
             Exit Sub
         End If
-        Try
-            Dim objPlayer As New System.Media.SoundPlayer(mstrPath)
-            objPlayer.Play()
-        Catch ex As Exception
-        End Try
+        Dim strFullPath As String = Path.GetFullPath(mstrPath)
+        Dim objThread As New Threading.Thread(Sub()
+                                                  Try
+                                                      Using objPlayer As New System.Media.SoundPlayer(strFullPath)
+                                                          objPlayer.PlaySync()
+                                                      End Using
+                                                  Catch ex As Exception
+                                                  End Try
+                                              End Sub)
+        objThread.IsBackground = True
+        objThread.Start()
     End Sub
 End Class

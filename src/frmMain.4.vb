@@ -305,6 +305,8 @@ Partial Public Class frmMain
         Next
 
         pblnGameOver = False
+        pblnComplete = False
+        pintMove = 0
 
         LOADDESCDATA()
         LOADOPTIONDATA()

@@ -16,6 +16,7 @@ Partial Public Class frmMain
     Public Sub LOADGAME()
         ENABLEALL()
         pblnGameOver = False
+        pblnComplete = False
 
         Dim mfrmStatus As New frmStatus
         mfrmStatus.Show("Setting up standard data")

@@ -3,8 +3,8 @@ Public Class PlayTests
     <Fact>
     Public Sub Walking_takes_open_exits_and_refuses_closed_ones()
         Ui.Run(Sub()
+                   pintMove = 99
                    Dim m = NewGame()
-                   Dim moves = pintMove
                    Go(m, "N")
                    Assert.Equal("Hilltop", Text(m, "lblDesc"))
                    Go(m, "N")
@@ -12,7 +12,7 @@ Public Class PlayTests
                    Assert.EndsWith("You can't go there." & vbLf, Text(m, "rtxtEvent").Replace(vbCr, ""))
                    Go(m, "SWE")
                    Assert.Equal(14, paintPlayer(2))
-                   Assert.Equal(moves + 5, pintMove)
+                   Assert.Equal(5, pintMove)
                    Assert.Equal(30, paintPlayer(3))
                End Sub)
     End Sub
@@ -141,6 +141,7 @@ Public Class PlayTests
     <Fact>
     Public Sub Death_ends_the_game_and_disables_play()
         Ui.Run(Sub()
+                   pblnComplete = True
                    Dim m = NewGame()
                    Place(m, 4, 3)
                    Ok()
