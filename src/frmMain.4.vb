@@ -59,7 +59,7 @@ Partial Public Class frmMain
 
     Private Sub FrmMain_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         ' Shutdown work runs for every way the form can be closed.
-        EXITMAIN()
+        EXITMAIN(e)
     End Sub
 
     Public Sub INITIALDATA()

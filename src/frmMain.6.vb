@@ -302,13 +302,15 @@ Partial Public Class frmMain
     ''' Asks before leaving, records a qualifying score, then shows the title screen and acts on the
     ''' choice made there.
     ''' </summary>
-    Public Sub EXITMAIN()
+    Public Sub EXITMAIN(Optional ByVal e As System.ComponentModel.CancelEventArgs = Nothing)
         Dim mintDialog As Integer
         ' Ask whether user wants to end the current session and go back to Title Screen
         mintDialog = MessageBox.Show("Quit Existing Game and Return to Title Screen?", "Confirmation", _
         MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
         ' Button2 is the default, so pressing Enter answers No and keeps the game running.
         If mintDialog = DialogResult.No Then
+            ' When the window is being closed, No keeps it open too.
+            If e IsNot Nothing Then e.Cancel = True
             Exit Sub
         End If
         ' Only a score strictly greater than paintHOF(10) is recorded; a tie is not.

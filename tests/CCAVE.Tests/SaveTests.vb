@@ -72,6 +72,14 @@ Public Class SaveTests
                    Assert.True(File.Exists("HOF.DAT"))
                    Assert.True(m.Visible)
                    Assert.Equal(14, paintPlayer(2))
+                   Ui.Answer(Sub(f) Ui.Click(f, "No"))
+                   m.Close()
+                   Assert.True(m.Visible)
+                   Ui.Answer(Sub(f) Ui.Click(f, "Yes"))
+                   Ui.Answer(Sub(f) Ui.Click(f, "4. LICENSE"))
+                   Ui.Answer(Sub(f) Ui.Click(f, "OK"))
+                   m.Close()
+                   Assert.False(m.Visible)
                End Sub)
     End Sub
 
