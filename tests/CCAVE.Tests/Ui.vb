@@ -68,7 +68,6 @@ Public Module Ui
             If frm.Modal AndAlso frm.Visible AndAlso Not mAnswered.Contains(frm) Then
                 mAnswered.Add(frm)
                 Seen.Add(frm.GetType().Name & ":" & frm.Text)
-                If Environment.GetEnvironmentVariable("UI_DUMP") <> "" Then Dump(frm)
                 If mAnswers.Count = 0 Then
                     Seen.Add("UNANSWERED")
                     frm.Dispose()
@@ -104,11 +103,4 @@ Public Module Ui
             Next
         Next
     End Function
-
-    Public Sub Dump(ByVal f As Form)
-        Console.WriteLine("FORM " & f.GetType().FullName & " '" & f.Text & "'")
-        For Each c In All(f)
-            Console.WriteLine("  " & c.GetType().Name & " name=" & c.Name & " text=" & c.Text)
-        Next
-    End Sub
 End Module
