@@ -8,11 +8,9 @@ Imports System.Text.RegularExpressions
 Namespace Global.System.Data.OleDb
 
     Public Class OleDbConnection
-        Public ReadOnly ConnectionString As String
         Public ReadOnly DataSource As String
 
         Public Sub New(ByVal strConnection As String)
-            ConnectionString = strConnection
             DataSource = Regex.Match(strConnection, "Data Source=([^;]*)", RegexOptions.IgnoreCase).Groups(1).Value
         End Sub
 

@@ -64,8 +64,8 @@ Public Module Game
     End Sub
 
     ''' <summary>Acknowledges the next message box.</summary>
-    Public Sub Ok(Optional ByVal caption As String = "OK")
-        Ui.Answer(Sub(f) Ui.Click(f, caption))
+    Public Sub Ok()
+        Ui.Answer(Sub(f) Ui.Click(f, "OK"))
     End Sub
 
     Public Function Text(ByVal m As Form, ByVal control As String) As String
