@@ -9,6 +9,7 @@ Public Class frmSay
 	
 	Private Sub frmSay_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		txtSay.Text = ""
+		pstrResponse = ""
         txtSay.Focus()
 	End Sub
 	Private Sub btnSay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSay.Click
@@ -18,7 +19,6 @@ Public Class frmSay
 	
 	Private Sub txtSay_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSay.KeyUp
 		If e.KeyCode = Keys.Escape Then
-			' Escape closes without clearing pstrResponse, unlike Cancel.
 			Me.Close()
 		End If
 		If e.KeyCode = Keys.Enter Then

@@ -107,6 +107,12 @@ Public Class PlayTests
         Ui.Run(Sub()
                    Dim m = NewGame()
                    Go(m, "E")
+                   Pick(m, 1)
+                   Dim start = Text(m, "rtxtEvent").Length
+                   Say(m, "abracadabra")
+                   Say(m, "")
+                   Assert.Equal("[SAY ABRACADABRA]|You say:'abracadabra'|Nothing happened...|[SAY ]|TESTER says nothing...",
+                                Text(m, "rtxtEvent").Substring(start).Replace(vbCr, "").Replace(vbLf, "|"))
                    Say(m, "plugh")
                    Assert.Equal(9, paintPlayer(2))
                    Say(m, "PLOVER")
@@ -127,11 +133,10 @@ Public Class PlayTests
                    Assert.Contains("found not enough treasures", Text(m, "rtxtEvent"))
                    Say(m, "HELLO")
                    Assert.Contains("You greet hello", Text(m, "rtxtEvent"))
-                   Say(m, "")
-                   Assert.Contains("TESTER says nothing...", Text(m, "rtxtEvent"))
-                   Say(m, "open sesame")
-                   Assert.Contains("You say:'open sesame'", Text(m, "rtxtEvent"))
                    Dim before = Text(m, "rtxtEvent")
+                   Ui.Answer(Sub(f) GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                                 Invoke(Ui.Find(Of TextBox)(f, "txtSay"), {New KeyEventArgs(Keys.Escape)}))
+                   Press(m, "btnSay")
                    Ui.Answer(Sub(f) Ui.Click(f, "Cancel"))
                    Press(m, "btnSay")
                    Assert.Equal(before, Text(m, "rtxtEvent"))
