@@ -72,6 +72,11 @@ Dim IV() As Byte = {&H22, &HD1, &H11, &HA8, &H82, &H62, &HDA, &H36}
                 End If
             Catch ex As Exception
                 MsgBox(ex.Message.ToString & "Perhaps you're using a bad password?")
+                ' Release both files and remove the unfinished output, so no locked or partial
+                ' file is left behind.
+                inFile.Close()
+                outFile.Close()
+                File.Delete(efname)
             End Try
 
     End Function

@@ -50,6 +50,7 @@ Partial Public Class frmHelp
         DISPLAYPIC()
     End Sub
     Public Sub DISPLAYPIC()
+        Dim imgOld As Image = picHelp.Image
 
         Select Case lstHelp.SelectedIndex
             Case 0
@@ -107,6 +108,8 @@ Partial Public Class frmHelp
                 End Select
                 mintPic += 1
         End Select
+        ' The page shown before is released once the next one is in its place.
+        If imgOld IsNot Nothing Then imgOld.Dispose()
 
     End Sub
 End Class

@@ -52,8 +52,7 @@ Public Class frmInput
         mblnOut = True
         If txtResponse.Text = "" Then
             mblnOut = False
-        End If
-        If Not IsNumeric(txtResponse.Text) Then
+        ElseIf Not IsNumeric(txtResponse.Text) Then
             txtResponse.Text = "0"
             mblnOut = True
         End If

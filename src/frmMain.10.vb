@@ -244,6 +244,7 @@ Partial Public Class frmMain
     End Sub
     Private Sub LstInventory_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles LstInventory.DoubleClick
         'Examines the selected item
+        If LstInventory.SelectedIndex < 0 Then Exit Sub
         pintMove = pintMove + 1
         rtxtEvent.Text &= "[" & pstrPlayername & " examines " _
         & pastrItem(paintPlayer(LstInventory.SelectedIndex + 1 + 19)) & "]" & vbNewLine

@@ -79,7 +79,7 @@ Partial Public Class frmMain
     DISPLAYITEM()
 
     'if the new room = true then add event text to the event box
-    If pblnNewRoom = True And mintEventLine > 5000 Then
+    If pblnNewRoom = True And mintEventLine >= 5000 Then
       rtxtEvent.Text = ""
       rtxtEvent.Text = "* " & lblDesc.Text & " *" & vbCrLf
       mintEventLine += 1

@@ -42,7 +42,7 @@ Partial Public Class frmMain
         ' action happened, so the generic reply is skipped. blnDisplayExam marks that the item
         ' leaves the inventory after this Select.
         Select Case paintPlayer(vintResponse + 19)
-            Case 5, 7, 8, 10, 11, 12, 13, 14, 15, 16, 17, 19, 20, 21, 22, 24, 25, 27, 30, 31
+            Case 5, 8, 10, 11, 12, 13, 14, 15, 16, 17, 19, 20, 21, 22, 24, 25, 27, 30, 31
                 'Items that have no use
                 rtxtEvent.Text &= "[USE " & UCase(pastrItem(CInt(paintPlayer(vintResponse + 19)))) & "]" & vbCrLf
                 rtxtEvent.Text &= "Nothing happened...It is of no use here." & vbCrLf
@@ -191,7 +191,7 @@ Partial Public Class frmMain
                 rtxtEvent.Text &= "You sample some food and it is delicious!"
                 rtxtEvent.Text &= "You decided to leave some, perhaps for use later in the cave adventure." & vbCrLf
 
-            Case 33 'Money
+            Case 7, 33 'Money
 
                 'PROGRAMMING TRAP
                 If paintPlayer(vintResponse + 19) = 7 Then
@@ -460,6 +460,7 @@ Partial Public Class frmMain
                 ' ShowDialog blocks until the dialog closes, so callers read the choice right
                 ' after this returns.
                 objInput.ShowDialog()
+                objInput.Dispose()
 
             Case 2
                 objInput = New frmInput
@@ -472,6 +473,7 @@ Partial Public Class frmMain
                     objInput.lstItem.Items.Add(vintLoop & " - " & pastrItem(CInt(paintPlayer(vintLoop + 19))))
                 Next vintLoop
                 objInput.ShowDialog()
+                objInput.Dispose()
 
             Case 3
                 objInput = New frmInput
@@ -484,6 +486,7 @@ Partial Public Class frmMain
                     objInput.lstItem.Items.Add(vintLoop & " - " & pastrItem(CInt(paintPlayer(vintLoop + 19))))
                 Next vintLoop
                 objInput.ShowDialog()
+                objInput.Dispose()
         End Select
     End Sub
 

@@ -85,7 +85,7 @@ Partial Public Class frmMain
         Dim filename As String = "c:\ccavtmp"
         ' The writer and stream are closed before cryptIt, so the whole text is flushed to disk
         ' when crypt opens the file.
-        Dim fs As FileStream = New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write, FileShare.None)
+        Dim fs As FileStream = New FileStream(filename, FileMode.Create, FileAccess.Write, FileShare.None)
         Dim w As StreamWriter = New StreamWriter(fs)
         w.WriteLine(txt)
         w.Close()

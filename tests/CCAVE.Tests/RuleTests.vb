@@ -157,8 +157,8 @@ Public Class RuleTests
     Public Sub Items_used_away_from_their_place_give_their_plain_reply()
         Ui.Run(Sub()
                    Dim m = NewGame()
-                   Place(m, 36, 7, 1, 3, 4, 6, 33, 26, 28, 32, 34, 9)
-                   For Each item In {7, 1, 3, 4, 6, 33, 26, 28, 32, 34, 9}
+                   Place(m, 36, 8, 1, 3, 4, 6, 33, 26, 28, 32, 34, 9)
+                   For Each item In {8, 1, 3, 4, 6, 33, 26, 28, 32, 34, 9}
                        Use(m, item)
                    Next
                    Dim events = Log(m)

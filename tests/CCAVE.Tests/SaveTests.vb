@@ -49,6 +49,19 @@ Public Class SaveTests
                    OpenFile(file)
                    Press(m2, "btnLoadGame")
                    Assert.Equal(saved, State())
+
+                   Dim junk = Path.Combine(Environment.CurrentDirectory, "JUNK.ADV")
+                   IO.File.WriteAllText(junk, "not a saved game!")
+                   Ui.Answer(Sub(f) Ui.Click(f, "Yes"))
+                   OpenFile(junk)
+                   Ok() : Ok()
+                   Ui.Answer(Sub(f) TypeAndOk(f, "ann"))
+                   Press(m2, "btnLoadGame")
+                   Assert.Equal("ANN", Text(m2, "lblName"))
+                   Assert.Equal(14, paintPlayer(2))
+                   Assert.False(IO.File.Exists("c:\tmpccavel"))
+                   Using New FileStream(junk, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+                   End Using
                End Sub)
     End Sub
 
