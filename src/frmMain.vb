@@ -1,4 +1,3 @@
-Imports DxVBLib
 Imports System.Data.OleDb
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
@@ -92,8 +91,8 @@ Partial Public Class frmMain
 #End Region
 
     ''' <summary>
-    ''' Windows Forms and the COM-based DirectX 7 library expect a single-threaded apartment, so
-    ''' removing this attribute can break clipboard, drag-and-drop and COM calls on this thread.
+    ''' Windows Forms expects a single-threaded apartment, so removing this attribute can break
+    ''' clipboard, drag-and-drop and COM calls on this thread.
     ''' </summary>
     <STAThread()> _
     Public Shared Sub Main()
