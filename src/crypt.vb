@@ -53,7 +53,7 @@ Dim IV() As Byte = {&H22, &HD1, &H11, &HA8, &H82, &H62, &HDA, &H36}
                     Do While count < filesize
                         encrypted = inFile.Read(buffer, 0, bufsize) 'read till the end of the file and
                         encStream.Write(buffer, 0, encrypted)       'write the from the file to the stream 
-                        count = CLng(Convert.ToInt32(count + (encrypted / crsp.BlockSize) * crsp.BlockSize))  'increment the counter
+                        count = Convert.ToInt32(count + (encrypted / crsp.BlockSize) * crsp.BlockSize)  'increment the counter
                     Loop
                     encStream.Close()    'close off the work then
                     inFile.Close()
@@ -64,14 +64,14 @@ Dim IV() As Byte = {&H22, &HD1, &H11, &HA8, &H82, &H62, &HDA, &H36}
                         encrypted = inFile.Read(buffer, 0, bufsize) 'read till the end of the file and
                         decStream.Write(buffer, 0, encrypted)       'write the from the file to the stream 
 
-                        count = CLng(Convert.ToInt32(count + (encrypted / crsp.BlockSize) * crsp.BlockSize))  'increment the counter
+                        count = Convert.ToInt32(count + (encrypted / crsp.BlockSize) * crsp.BlockSize)  'increment the counter
                     Loop
                     decStream.Close()    'close off the work then
                     inFile.Close()
                     outFile.Close()
                 End If
             Catch ex As Exception
-                MsgBox(ex.Message.ToString & "Perhaps you're using a bad password?")
+                MsgBox(ex.Message & "Perhaps you're using a bad password?")
                 ' Release both files and remove the unfinished output, so no locked or partial
                 ' file is left behind.
                 inFile.Close()

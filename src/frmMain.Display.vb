@@ -11,9 +11,6 @@ Partial Public Class frmMain
     Dim intNo As Integer
     Dim intItem As Integer
     Dim strItem As String
-    Dim lngXPos As Long
-    Dim lngYPos As Long
-    Dim lngPlayerno As Long
 
     lblRoomId.Text = "(" & paintPlayer(1) & "," & paintPlayer(2) & ")"
 
@@ -103,14 +100,6 @@ Partial Public Class frmMain
     ' Moving the caret to the end keeps the newest event line in view.
     rtxtEvent.SelectionStart = Len(rtxtEvent.Text)
     rtxtEvent.Focus()
-
-    lngPlayerno = paintPlayer(1)
-    Select Case lngPlayerno
-      Case 1
-        lngYPos = paintPlayer(2)
-      Case 2
-        lngXPos = paintPlayer(2)
-    End Select
 
     'SHOW OPTION AVAILABLE
     Dim intOpt As Integer

@@ -250,7 +250,6 @@ Partial Public Class frmMain
 
         Dim pRoom As Integer
 
-        pCtr = 1
         For Each dr In dt.Rows
             pRoom = dr(0)
 
@@ -280,11 +279,8 @@ Partial Public Class frmMain
             Next
         Next
 
-        pCtr += 1
         rtxtEvent.Text = ""
 
-
-        pstrPlayername = pstrPlayername
         ' LOADDESCDATA and LOADOPTIONDATA choose their tables from paintPlayer(1), so the level
         ' must be set before they are called.
         paintPlayer(1) = 1
@@ -403,7 +399,7 @@ Partial Public Class frmMain
 
     Public Sub LOADNEXTLEVEL()
 
-        Dim pCtr, pCtr2, pCtr3, pCtr4 As Integer
+        Dim pCtr2, pCtr3, pCtr4 As Integer
 
         'RINFO room desc and story text
         Select Case paintPlayer(15)
@@ -429,8 +425,6 @@ Partial Public Class frmMain
 
         Dim pRoom As Integer
 
-        pCtr = 1
-
         For Each dr In dt.Rows
             pRoom = dr(0)
 
@@ -455,8 +449,6 @@ Partial Public Class frmMain
                 paintRoomOption(paintPlayer(1), pRoom, pCtr4) = dr(15 + pCtr4)
             Next
         Next
-
-        pCtr += 1
 
         ' The description and option tables are reloaded only after the room data for the new
         ' level is stored.

@@ -59,7 +59,7 @@ Partial Public Class frmMain
                 ' Only the text after the first separator is parsed. IndexOf gives -1 when the
                 ' separator is missing, so Substring(0) then parses the whole line.
                 mintFind = mstrllineread.IndexOf(",")
-                paintPlayer(i) = CLng(mstrllineread.Substring(mintFind + 1))
+                paintPlayer(i) = CInt(mstrllineread.Substring(mintFind + 1))
 
             Next
 

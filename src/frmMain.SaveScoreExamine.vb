@@ -21,9 +21,6 @@ Partial Public Class frmMain
         encrypted = New crypt("encrypt")
         Dim i As Integer
         Dim j As Integer
-        Dim k As Integer
-        Dim l As Integer
-        Dim m As Integer
         Dim read As Integer
         Dim write As Integer
         Dim strFileName2 As String = pstrPlayername & ".ADV"
@@ -107,8 +104,6 @@ Partial Public Class frmMain
         Dim intr As Integer
         Dim i As Integer
         Dim j As Integer
-        Dim k As Integer
-        Dim l As Integer
         ' Counting down means the last match wins, so paintins ends at the lowest slot holding
         ' this name, or 0 when the name is not listed.
         For i = 10 To 1 Step -1
@@ -175,18 +170,7 @@ Partial Public Class frmMain
         Dim j As Integer
         Dim k As Integer
         Dim l As Integer
-        Dim m As Integer
-        Dim n As Integer
-        Dim o As Integer
-        Dim read As Integer
-        Dim write As Integer
         Dim strFileName2 As String = "HOF.DAT"
-        Dim COMBOFILE As String
-        Dim intTotalRecords As Integer
-        Dim intFileNumber As Integer
-        Dim strInput As String
-        Dim strData As String
-        Dim blnFirstRecord As Boolean
 
         TextBox1.Text = ""
         Dim textb As StringBuilder

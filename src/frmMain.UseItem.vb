@@ -44,7 +44,7 @@ Partial Public Class frmMain
         Select Case paintPlayer(vintResponse + 19)
             Case 5, 8, 10, 11, 12, 13, 14, 15, 16, 17, 19, 20, 21, 22, 24, 25, 27, 30, 31
                 'Items that have no use
-                rtxtEvent.Text &= "[USE " & UCase(pastrItem(CInt(paintPlayer(vintResponse + 19)))) & "]" & vbCrLf
+                rtxtEvent.Text &= "[USE " & UCase(pastrItem(paintPlayer(vintResponse + 19))) & "]" & vbCrLf
                 rtxtEvent.Text &= "Nothing happened...It is of no use here." & vbCrLf
 
             Case 1 'Keys
@@ -470,7 +470,7 @@ Partial Public Class frmMain
 
                 For vintLoop = 1 To 11
                     If paintPlayer(vintLoop + 19) = 0 Then Exit For
-                    objInput.lstItem.Items.Add(vintLoop & " - " & pastrItem(CInt(paintPlayer(vintLoop + 19))))
+                    objInput.lstItem.Items.Add(vintLoop & " - " & pastrItem(paintPlayer(vintLoop + 19)))
                 Next vintLoop
                 objInput.ShowDialog()
                 objInput.Dispose()
@@ -483,7 +483,7 @@ Partial Public Class frmMain
 
                 For vintLoop = 1 To 11
                     If paintPlayer(vintLoop + 19) = 0 Then Exit For
-                    objInput.lstItem.Items.Add(vintLoop & " - " & pastrItem(CInt(paintPlayer(vintLoop + 19))))
+                    objInput.lstItem.Items.Add(vintLoop & " - " & pastrItem(paintPlayer(vintLoop + 19)))
                 Next vintLoop
                 objInput.ShowDialog()
                 objInput.Dispose()
