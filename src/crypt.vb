@@ -40,7 +40,7 @@ Dim IV() As Byte = {&H22, &HD1, &H11, &HA8, &H82, &H62, &HDA, &H36}
             Dim bufsize As Integer = 4096 'we'll read the file 4096 bytes at a time
             Dim buffer(bufsize) As Byte             'buffer to hold the stuff read from or being passed to the stream we will be using for encryption
             Dim count, filesize As Long
-            Dim encrypted As Integer
+            Dim bytesRead As Integer
             count = 0 'bytes processed so far
             Dim inFile As FileStream = New FileStream(pfname, FileMode.Open, FileAccess.Read)  'open "plaintext" file for encryption
             Dim outFile As FileStream = New FileStream(efname, FileMode.OpenOrCreate, FileAccess.Write)  'open destination file for "ciphertext" file
@@ -51,9 +51,9 @@ Dim IV() As Byte = {&H22, &HD1, &H11, &HA8, &H82, &H62, &HDA, &H36}
                 If Way = "encrypt" Then
                     Dim encStream As CryptoStream = New CryptoStream(outFile, crsp.CreateEncryptor(Key, IV), CryptoStreamMode.Write)
                     Do While count < filesize
-                        encrypted = inFile.Read(buffer, 0, bufsize) 'read till the end of the file and
-                        encStream.Write(buffer, 0, encrypted)       'write the from the file to the stream 
-                        count = Convert.ToInt32(count + (encrypted / crsp.BlockSize) * crsp.BlockSize)  'increment the counter
+                        bytesRead = inFile.Read(buffer, 0, bufsize) 'read till the end of the file and
+                        encStream.Write(buffer, 0, bytesRead)       'write the from the file to the stream 
+                        count = Convert.ToInt32(count + (bytesRead / crsp.BlockSize) * crsp.BlockSize)  'increment the counter
                     Loop
                     encStream.Close()    'close off the work then
                     inFile.Close()
@@ -61,10 +61,10 @@ Dim IV() As Byte = {&H22, &HD1, &H11, &HA8, &H82, &H62, &HDA, &H36}
                 Else '(way = decrypt)
                     Dim decStream As CryptoStream = New CryptoStream(outFile, crsp.CreateDecryptor(Key, IV), CryptoStreamMode.Write)
                     Do While count < filesize
-                        encrypted = inFile.Read(buffer, 0, bufsize) 'read till the end of the file and
-                        decStream.Write(buffer, 0, encrypted)       'write the from the file to the stream 
+                        bytesRead = inFile.Read(buffer, 0, bufsize) 'read till the end of the file and
+                        decStream.Write(buffer, 0, bytesRead)       'write the from the file to the stream 
 
-                        count = Convert.ToInt32(count + (encrypted / crsp.BlockSize) * crsp.BlockSize)  'increment the counter
+                        count = Convert.ToInt32(count + (bytesRead / crsp.BlockSize) * crsp.BlockSize)  'increment the counter
                     Loop
                     decStream.Close()    'close off the work then
                     inFile.Close()

@@ -13,34 +13,34 @@ Partial Public Class frmMain
         Me.Visible = False
         Me.Text = pstrVersion & " (www.cavegame.example)"
 
-        Dim v As New frmTitle
+        Dim objTitle As New frmTitle
 
-        v.ShowDialog()
+        objTitle.ShowDialog()
 
         Select Case pintTitleSelect
             Case 1
-                Dim r As New frmStatus
-                r.Show("Setting up standard data")
+                Dim objStatus As New frmStatus
+                objStatus.Show("Setting up standard data")
                 INITIALDATA()
-                r.Show("Loading New Game Data")
+                objStatus.Show("Loading New Game Data")
                 NEWGAME()
-                r.Close()
+                objStatus.Close()
             Case 2
                 ' The file is chosen first. If the dialog is cancelled, FileName stays empty and a
                 ' new game is started instead.
                 LOADGAMEDIALOG()
-                Dim s As New frmStatus
-                s.Show("Setting up standard data")
+                Dim objStatus As New frmStatus
+                objStatus.Show("Setting up standard data")
                 ' The standard item and direction texts are filled in before either path, because
                 ' they are not part of the saved or new-game data.
                 INITIALDATA()
-                s.Close()
+                objStatus.Close()
 
                 If pstrFilename = "" Then
-                    Dim r As New frmStatus
-                    r.Show("Loading New Game Data")
+                    Dim objStatus2 As New frmStatus
+                    objStatus2.Show("Loading New Game Data")
                     NEWGAME()
-                    r.Close()
+                    objStatus2.Close()
                 Else
                     LOADGAME()
                 End If

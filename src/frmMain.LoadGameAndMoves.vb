@@ -457,17 +457,17 @@ Partial Public Class frmMain
                                 Exit Sub
 
                             Case 18
-                                ' check for Whale
-                                Dim mblnWhale As Boolean = False
+                                ' check for the clam
+                                Dim mblnClam As Boolean = False
                                 ' Inventory slots are paintPlayer(20) to paintPlayer(30). Item 11
                                 ' or 12 in any of them closes this passage; otherwise the normal
                                 ' move goes ahead.
                                 For intI As Integer = 20 To 30
                                     If (paintPlayer(intI) = 11 Or paintPlayer(intI) = 12) Then
-                                        mblnWhale = True
+                                        mblnClam = True
                                     End If
                                 Next
-                                If mblnWhale Then
+                                If mblnClam Then
                                     rtxtEvent.Text &= "You can't go there." & vbCrLf
                                     rtxtEvent.Text &= "You can't fit this five-foot clam theough the little passage." & vbCrLf
                                     rtxtEvent.SelectionStart = Len(rtxtEvent.Text)
@@ -549,14 +549,14 @@ Partial Public Class frmMain
                     Case 1
                         Select Case paintPlayer(2)
                             Case 6
-                                ' check for Whale
-                                Dim mblnWhale As Boolean = False
+                                ' check for the clam
+                                Dim mblnClam As Boolean = False
                                 For intI As Integer = 20 To 30
                                     If (paintPlayer(intI) = 11 Or paintPlayer(intI) = 12) Then
-                                        mblnWhale = True
+                                        mblnClam = True
                                     End If
                                 Next
-                                If mblnWhale Then
+                                If mblnClam Then
                                     rtxtEvent.Text &= "You can't go there." & vbCrLf
                                     rtxtEvent.Text &= "You can't fit this five-foot clam theough the little passage." & vbCrLf
                                     rtxtEvent.SelectionStart = Len(rtxtEvent.Text)

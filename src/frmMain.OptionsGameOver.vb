@@ -6,8 +6,8 @@ Partial Public Class frmMain
 #End Region
     Public Sub OPTIONRESPONSE()
         ' Allows user to select option, and proceeds accordingly
-        Dim p As New SoundPlayer(".\WAV-GENERAL\Clickopt.WAV")
-        p.PlaySound()
+        Dim sndClick As New SoundPlayer(".\WAV-GENERAL\Clickopt.WAV")
+        sndClick.PlaySound()
         ' Only options 1 to 3 have labels, so choosing option 4 or 5 echoes nothing to the event
         ' log.
         Select Case pintOption
@@ -72,8 +72,8 @@ Partial Public Class frmMain
                                 rtxtEvent.Text &= "You opened the enormous clamp!" & vbNewLine
                                 rtxtEvent.Text &= "A glistening pearl falls out of the clam and rolls away."
                                 rtxtEvent.Text &= "Goodness, this must be an oyster!"
-                                Dim ps As New SoundPlayer(".\WAV-GENERAL\drop2.wav")
-                                ps.PlaySound()
+                                Dim sndDrop As New SoundPlayer(".\WAV-GENERAL\drop2.wav")
+                                sndDrop.PlaySound()
 
                                 paintSpecial(7) = 1
                                 ' paintPlayer(3) is the score and paintPlayer(4) the treasure
@@ -177,8 +177,8 @@ Partial Public Class frmMain
                     Case 27 'Boulder
                         rtxtEvent.Text &= "You killed a dragon with your bare hands. Unbelievable, eh!"
 
-                        Dim pp As New SoundPlayer(".\WAV-GENERAL\punch.wav")
-                        pp.PlaySound()
+                        Dim sndPunch As New SoundPlayer(".\WAV-GENERAL\punch.wav")
+                        sndPunch.PlaySound()
 
                         ' This is the same +50 score and +1 treasure as the clam, so both count
                         ' toward the completion percentage.
@@ -261,8 +261,8 @@ Partial Public Class frmMain
     Public Sub GAMEOVER()
         ' Game has ended, one way or another.
         If pblnComplete = False Then
-            Dim pg As New SoundPlayer(".\MIDI\Gameover.mid")
-            pg.PlaySound()
+            Dim sndGameOver As New SoundPlayer(".\MIDI\Gameover.mid")
+            sndGameOver.PlaySound()
         End If
 
         rtxtEvent.Text &= pstrGameover & vbNewLine
@@ -274,8 +274,8 @@ Partial Public Class frmMain
         ' text is then overwritten with the victory summary.
         MsgBox(pstrGameover)
         If pblnComplete = True Then
-            Dim pc As New SoundPlayer(".\MIDI\Complete.mid")
-            pc.PlaySound()
+            Dim sndComplete As New SoundPlayer(".\MIDI\Complete.mid")
+            sndComplete.PlaySound()
 
             pstrGameover = "You march through the hole and find yourself in the main office, "
             pstrGameover &= "where a cheering band of friendly elves carry the conquering adventurer (Yes,thats you) off to the sunset..." & vbNewLine

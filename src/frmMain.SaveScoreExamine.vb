@@ -10,19 +10,19 @@ Partial Public Class frmMain
 #Region " Windows Form Designer generated code "
 
     Private Sub btnSaveGame_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveGame.Click
-        Dim z As Integer = MessageBox.Show("Saving Current Game? (will overwrite any existing file)", "Confirmation Needed...", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
-        If z = vbNo Then 'cancel
+        Dim intAnswer As Integer = MessageBox.Show("Saving Current Game? (will overwrite any existing file)", "Confirmation Needed...", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+        If intAnswer = vbNo Then 'cancel
             Exit Sub
         End If
         TextBox1.Text = ""
         Dim textb As StringBuilder
 
-        Dim encrypted As crypt
-        encrypted = New crypt("encrypt")
+        Dim objCrypt As crypt
+        objCrypt = New crypt("encrypt")
         Dim i As Integer
         Dim j As Integer
-        Dim read As Integer
-        Dim write As Integer
+        Dim intLevel As Integer
+        Dim intRoom As Integer
         Dim strFileName2 As String = pstrPlayername & ".ADV"
         TextBox1.Text = pstrPlayername & Chr(13) & Chr(10) 'playername
         'save players attributes
@@ -31,33 +31,33 @@ Partial Public Class frmMain
         Next
         ' Only rooms on the player's current level are saved: the level comes from paintPlayer(1)
         ' and the room number runs from 1 to 144. Each line is tagged "(level,room) #".
-        read = paintPlayer(1)
-        write = 1
+        intLevel = paintPlayer(1)
+        intRoom = 1
         ' The order of lines written here is the save file's layout. A normal room writes 6 + 7 +
         ' 4 + 5 = 22 lines. Room 15 writes 6 + 30 + 4 + 5 = 45 lines.
         For i = 1 To 144
-            TextBox1.Text = TextBox1.Text & "(" & read & "," & write & ") #" & paintRoomDesc(read, write) & Chr(13) & Chr(10)
-            TextBox1.Text = TextBox1.Text & "(" & read & "," & write & ") #" & paintRoomDesc2(read, write) & Chr(13) & Chr(10)
-            TextBox1.Text = TextBox1.Text & "(" & read & "," & write & ") #" & paintNorth(read, write) & Chr(13) & Chr(10)
-            TextBox1.Text = TextBox1.Text & "(" & read & "," & write & ") #" & paintSouth(read, write) & Chr(13) & Chr(10)
-            TextBox1.Text = TextBox1.Text & "(" & read & "," & write & ") #" & paintEast(read, write) & Chr(13) & Chr(10)
-            TextBox1.Text = TextBox1.Text & "(" & read & "," & write & ") #" & paintWest(read, write) & Chr(13) & Chr(10)
-            If write <> 15 Then 'for all rooms except the gym (due to number of old strength moves)
+            TextBox1.Text = TextBox1.Text & "(" & intLevel & "," & intRoom & ") #" & paintRoomDesc(intLevel, intRoom) & Chr(13) & Chr(10)
+            TextBox1.Text = TextBox1.Text & "(" & intLevel & "," & intRoom & ") #" & paintRoomDesc2(intLevel, intRoom) & Chr(13) & Chr(10)
+            TextBox1.Text = TextBox1.Text & "(" & intLevel & "," & intRoom & ") #" & paintNorth(intLevel, intRoom) & Chr(13) & Chr(10)
+            TextBox1.Text = TextBox1.Text & "(" & intLevel & "," & intRoom & ") #" & paintSouth(intLevel, intRoom) & Chr(13) & Chr(10)
+            TextBox1.Text = TextBox1.Text & "(" & intLevel & "," & intRoom & ") #" & paintEast(intLevel, intRoom) & Chr(13) & Chr(10)
+            TextBox1.Text = TextBox1.Text & "(" & intLevel & "," & intRoom & ") #" & paintWest(intLevel, intRoom) & Chr(13) & Chr(10)
+            If intRoom <> 15 Then 'for all rooms except the gym (due to number of old strength moves)
                 For j = 1 To 7 'ITEMS
-                    TextBox1.Text = TextBox1.Text & "(" & read & "," & write & ") #" & paintRoomItem(read, write, j) & Chr(13) & Chr(10)
+                    TextBox1.Text = TextBox1.Text & "(" & intLevel & "," & intRoom & ") #" & paintRoomItem(intLevel, intRoom, j) & Chr(13) & Chr(10)
                 Next
             Else
                 For j = 1 To 30 'gym
-                    TextBox1.Text = TextBox1.Text & "(" & read & "," & write & ") #" & paintRoomItem(read, write, j) & Chr(13) & Chr(10)
+                    TextBox1.Text = TextBox1.Text & "(" & intLevel & "," & intRoom & ") #" & paintRoomItem(intLevel, intRoom, j) & Chr(13) & Chr(10)
                 Next
             End If
             For j = 1 To 4 'EXAMINE
-                TextBox1.Text = TextBox1.Text & "(" & read & "," & write & ") #" & paintRoomExam(read, write, j) & Chr(13) & Chr(10)
+                TextBox1.Text = TextBox1.Text & "(" & intLevel & "," & intRoom & ") #" & paintRoomExam(intLevel, intRoom, j) & Chr(13) & Chr(10)
             Next
             For j = 1 To 5 'OPTION
-                TextBox1.Text = TextBox1.Text & "(" & read & "," & write & ") #" & paintRoomOption(read, write, j) & Chr(13) & Chr(10)
+                TextBox1.Text = TextBox1.Text & "(" & intLevel & "," & intRoom & ") #" & paintRoomOption(intLevel, intRoom, j) & Chr(13) & Chr(10)
             Next
-            write = write + 1
+            intRoom = intRoom + 1
         Next
         For j = 1 To 144
             TextBox1.Text = TextBox1.Text & pablnRoomVisit(j) & Chr(13) & Chr(10)
@@ -69,9 +69,9 @@ Partial Public Class frmMain
         TextBox1.Text = TextBox1.Text & pstrVersion & Chr(13) & Chr(10)
         ' crypt reads its plain text from filetoopen and writes the encrypted result to
         ' filetosave, so the temp file must hold the full text before cryptIt runs.
-        encrypted.filetoopen = "c:\ccavtmp"
-        encrypted.filetosave = strFileName2
-        encrypted.password = "13579246"
+        objCrypt.filetoopen = "c:\ccavtmp"
+        objCrypt.filetosave = strFileName2
+        objCrypt.password = "13579246"
         Dim txt As String
         txt = TextBox1.Text
         If txt.Length < 1 Then
@@ -90,31 +90,31 @@ Partial Public Class frmMain
 
         ' Nothing is encrypted until this call. The temp file is deleted only afterwards, which
         ' removes the plain-text copy.
-        textb = encrypted.cryptIt 'make sure to do this to actually encrypt!
+        textb = objCrypt.cryptIt 'make sure to do this to actually encrypt!
         Try
-            Dim READ_file As New FileInfo("c:\ccavtmp")
-            READ_file.Delete()
+            Dim objTempFile As New FileInfo("c:\ccavtmp")
+            objTempFile.Delete()
         Catch ex As Exception
             MsgBox("ERROR SAVING FILE!")
         End Try
     End Sub
     Public Sub SETHIGHSCORE()
-        Dim clinea As Integer = 0
-        Dim paintins As Integer = 0
+        Dim intRank As Integer = 0
+        Dim intOldRank As Integer = 0
         Dim intr As Integer
         Dim i As Integer
         Dim j As Integer
-        ' Counting down means the last match wins, so paintins ends at the lowest slot holding
+        ' Counting down means the last match wins, so intOldRank ends at the lowest slot holding
         ' this name, or 0 when the name is not listed.
         For i = 10 To 1 Step -1
             If pstrPlayername = pastrHOF(i) Then
-                paintins = i
+                intOldRank = i
             End If
         Next
-        If paintins <> 0 Then
+        If intOldRank <> 0 Then
             ' A player already in first place can only raise their own score. Either way the
             ' method ends here, with no shifting.
-            If paintins = 1 Then
+            If intOldRank = 1 Then
                 If paintPlayer(3) > paintHOF(1) Then
                     pastrHOF(1) = pstrPlayername
                     paintHOF(1) = paintPlayer(3)
@@ -123,15 +123,15 @@ Partial Public Class frmMain
                     UPDATEHIGHSCORE()
                 End If
                 Exit Sub
-            ElseIf paintins = 0 Then
+            ElseIf intOldRank = 0 Then
 
             Else
                 ' A lower or equal score leaves the table alone. A higher score first removes the
-                ' old entry by pulling slots paintins+1 to 10 up one place.
-                If paintPlayer(3) <= paintHOF(paintins) Then
+                ' old entry by pulling slots intOldRank+1 to 10 up one place.
+                If paintPlayer(3) <= paintHOF(intOldRank) Then
                     Exit Sub
                 Else
-                    For intr = paintins To 9
+                    For intr = intOldRank To 9
                         pastrHOF(intr) = pastrHOF(intr + 1)
                         paintHOF(intr) = paintHOF(intr + 1)
                         paintHOFP(intr) = paintHOFP(intr + 1)
@@ -140,27 +140,27 @@ Partial Public Class frmMain
                 End If
             End If
         End If
-        ' clinea becomes the lowest slot whose score the player meets or beats. On a tie the new
+        ' intRank becomes the lowest slot whose score the player meets or beats. On a tie the new
         ' entry goes above the old one. Example: with scores 90, 80, 70, ... a score of 75 gives
-        ' clinea = 3.
+        ' intRank = 3.
         For i = 10 To 1 Step -1
             If paintPlayer(3) >= paintHOF(i) Then
-                clinea = i
+                intRank = i
             End If
         Next
-        ' Entries from clinea down move one slot lower, and the old tenth entry is dropped.
-        For j = 10 To clinea + 1 Step -1
+        ' Entries from intRank down move one slot lower, and the old tenth entry is dropped.
+        For j = 10 To intRank + 1 Step -1
             pastrHOF(j) = pastrHOF(j - 1)
             paintHOF(j) = paintHOF(j - 1)
             paintHOFP(j) = paintHOFP(j - 1)
             paintHOFM(j) = paintHOFM(j - 1)
         Next
-        pastrHOF(clinea) = pstrPlayername
-        paintHOF(clinea) = paintPlayer(3)
+        pastrHOF(intRank) = pstrPlayername
+        paintHOF(intRank) = paintPlayer(3)
         ' This is the completion percentage, and pintCompletion must be nonzero. Example:
         ' paintPlayer(4) = 30 and pintCompletion = 120 give 25.
-        paintHOFP(clinea) = paintPlayer(4) / pintCompletion * 100
-        paintHOFM(clinea) = pintMove
+        paintHOFP(intRank) = paintPlayer(4) / pintCompletion * 100
+        paintHOFM(intRank) = pintMove
         UPDATEHIGHSCORE()
 
     End Sub
@@ -175,8 +175,8 @@ Partial Public Class frmMain
         TextBox1.Text = ""
         Dim textb As StringBuilder
 
-        Dim Cryptation As crypt
-        Cryptation = New crypt("encrypt")
+        Dim objCrypt As crypt
+        objCrypt = New crypt("encrypt")
 
         ' The layout is 10 names, then 10 scores, 10 percentages and 10 move counts, each in slot
         ' order, then the version: 41 lines in all.
@@ -193,9 +193,9 @@ Partial Public Class frmMain
             TextBox1.Text = TextBox1.Text & paintHOFM(l) & Chr(13) & Chr(10)
         Next
         TextBox1.Text = TextBox1.Text & pstrVersion & Chr(13) & Chr(10)
-        Cryptation.filetoopen = "c:\ccavtmp"
-        Cryptation.filetosave = strFileName2
-        Cryptation.password = "13579246"
+        objCrypt.filetoopen = "c:\ccavtmp"
+        objCrypt.filetosave = strFileName2
+        objCrypt.password = "13579246"
         Dim txt As String
         txt = TextBox1.Text
         If txt.Length < 1 Then
@@ -212,10 +212,10 @@ Partial Public Class frmMain
         w.Close()
         fs.Close()
 
-        textb = Cryptation.cryptIt
+        textb = objCrypt.cryptIt
 
-        Dim READ_file As New FileInfo("c:\ccavtmp")
-        READ_file.Delete()
+        Dim objTempFile As New FileInfo("c:\ccavtmp")
+        objTempFile.Delete()
     End Sub
 
     Public Sub UPDATEHIGHSCORE2()

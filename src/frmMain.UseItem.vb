@@ -4,7 +4,7 @@ Partial Public Class frmMain
     Private Sub btnUseItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUseItem.Click
         pintMove = pintMove + 1
 
-        Dim blnDisplayExam As Boolean = False
+        Dim blnRemoveItem As Boolean = False
         Dim blnUse As Boolean
         Dim vintResponse, vintRow As Integer
         Dim objsound As SoundPlayer
@@ -39,7 +39,7 @@ Partial Public Class frmMain
 
         blnUse = False
         ' The item code in the chosen slot picks the action. blnUse marks that a location-specific
-        ' action happened, so the generic reply is skipped. blnDisplayExam marks that the item
+        ' action happened, so the generic reply is skipped. blnRemoveItem marks that the item
         ' leaves the inventory after this Select.
         Select Case paintPlayer(vintResponse + 19)
             Case 5, 8, 10, 11, 12, 13, 14, 15, 16, 17, 19, 20, 21, 22, 24, 25, 27, 30, 31
@@ -180,7 +180,7 @@ Partial Public Class frmMain
                     rtxtEvent.Text &= "The bear eagerly wolfs down all your food after which he seems to calm down"
                     rtxtEvent.Text &= "and even becomes rather friendly to you." & vbCrLf
                     paintRoomExam(1, 57, 1) = 225 'Change the bear from angry to tame
-                    blnDisplayExam = True
+                    blnRemoveItem = True
                     paintSpecial(5) = 1
                     blnUse = True
                 End If
@@ -245,7 +245,7 @@ Partial Public Class frmMain
             Case 18 'Little Bird
                 rtxtEvent.Text &= "[RELEASE THE LITTLE BIRD]" & vbCrLf
                 rtxtEvent.Text &= "The little bird is released from your hand." & vbCrLf
-                blnDisplayExam = True
+                blnRemoveItem = True
 
                 'GAMEOVER
                 'User release the little bird at (1,33) when the snake is awake
@@ -287,7 +287,7 @@ Partial Public Class frmMain
                     paintPlayer(4) += 1
                     ' Setting 1 stops the trade from repeating, and the eggs leave the inventory.
                     paintSpecial(4) = 1
-                    blnDisplayExam = True
+                    blnRemoveItem = True
                 End If
 
                 'Trying to with golden eggs at (1,71)
@@ -348,14 +348,14 @@ Partial Public Class frmMain
                     paintSpecial(4) = 2
                     paintPlayer(3) += 50
                     paintPlayer(4) += 1
-                    blnDisplayExam = True
-                    ' The bear goes back into the room on both branches, and blnDisplayExam takes
+                    blnRemoveItem = True
+                    ' The bear goes back into the room on both branches, and blnRemoveItem takes
                     ' it out of the inventory.
                     ADDITEM(29)
                 Else
                     rtxtEvent.Text &= "[FREE BEAR]" & vbCrLf
                     rtxtEvent.Text &= "It seems that the bear is of no particular use here." & vbCrLf
-                    blnDisplayExam = True
+                    blnRemoveItem = True
                     ADDITEM(29)
                 End If
             Case 32 'Quartz Rod
@@ -394,7 +394,7 @@ Partial Public Class frmMain
                     paintPlayer(4) += 1
                     objsound = New SoundPlayer(".\WAV-GENERAL\Dying.wav")
                     objsound.PlaySound()
-                    blnDisplayExam = True
+                    blnRemoveItem = True
                 Else
                     rtxtEvent.Text &= "The knife is of no use here." & vbCrLf
                 End If
@@ -402,7 +402,7 @@ Partial Public Class frmMain
         End Select
 
         'Remove the used item from the inventory
-        If blnDisplayExam Then
+        If blnRemoveItem Then
             paintPlayer(vintResponse + 19) = 0
             ' Slot n is stored at paintPlayer(n + 19); the loop stops at 10 because slot 11 has no
             ' later slot to copy from.
@@ -491,17 +491,17 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btnLoadGame_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadGame.Click
-        Dim vstrYes As Integer
+        Dim vintAnswer As Integer
         Dim vform As frmStatus
 
         ' No is the default button so that pressing Enter by accident does not replace the current
         ' game.
-        vstrYes = MessageBox.Show("Loading Data from existing file?", "Loading previous saved game data", _
+        vintAnswer = MessageBox.Show("Loading Data from existing file?", "Loading previous saved game data", _
                         MessageBoxButtons.YesNo, MessageBoxIcon.Warning, _
                         MessageBoxDefaultButton.Button2)
 
         ' Ask the user if he want to load the existing data
-        If vstrYes <> vbYes Then
+        If vintAnswer <> vbYes Then
             Exit Sub
         End If
 

@@ -138,7 +138,7 @@ Partial Public Class frmMain
         Dim lintItemToCheck As Integer
         Dim lintRoomItemCounts As Integer
         Dim lintPlayerInventory As Integer
-        Dim lblnSnakeHere As Boolean
+        Dim lblnBirdDisturbed As Boolean
         Dim lintInventoryLoop As Integer
 
         ' The move is counted even if the pick-up is refused below.
@@ -196,19 +196,19 @@ Partial Public Class frmMain
 
             '#############################   Bird in the cave picking up ############
             Case 18 'Item "Bird"
-                lblnSnakeHere = False 'This is a short circuit variable to test if there is snake
-                'loop a Player inventory to check if a snake is in the player's inventory
+                lblnBirdDisturbed = False 'Set when an item held disturbs the bird
+                'loop a Player inventory to check for an item that disturbs the bird
                 For lintInventoryLoop = 20 To 30
                     ' Holding any of items 32, 17 or 19 blocks catching item 18. The loop does not
                     ' exit early; it only records that a match was found.
                     If paintPlayer(lintInventoryLoop) = 32 Or _
                        paintPlayer(lintInventoryLoop) = 17 Or _
                        paintPlayer(lintInventoryLoop) = 19 Then
-                        lblnSnakeHere = True    'if yes then turn the lblnSnakeHere = true
+                        lblnBirdDisturbed = True    'if yes then turn the lblnBirdDisturbed = true
                     End If
                 Next
 
-                If lblnSnakeHere = True Then    'lblnSnakeHere is true that means a snake is near the bird so no pick up
+                If lblnBirdDisturbed = True Then    'lblnBirdDisturbed is true that means an item held disturbs the bird so no pick up
                     rtxtEvent.Text += "The bird was unafraid when you entered, but as you approach," + _
                                     "it becomes disturbed and you cannot catch it." + _
                                     "The bird seems to be disturbed by one of the item you are holding..." + vbCrLf
@@ -217,7 +217,7 @@ Partial Public Class frmMain
                     ' A refused catch exits before compaction, so the room list stays unchanged.
                     Exit Sub
 
-                Else    'No snake is found by a bird, so player is allowed to pick up a bird
+                Else    'Nothing held disturbs the bird, so player is allowed to pick up a bird
                     rtxtEvent.Text += "You pick up " + pastrItem(paintRoomItem(paintPlayer(1), paintPlayer(2), lintItemLoop)) + vbCrLf
                     ' Update palyer's inventory
                     lintPlayerInventory = 20    ' the first inventory box of player is found to put in

@@ -28,18 +28,18 @@ Public Class frmSay
 	End Sub
 	
 	Public Sub PROCESSTEXT()
-		Dim strDataMOM As String
-		Dim lonCount As Integer
+		Dim strWord As String
+		Dim intCount As Integer
 		Dim intNumberOfItemsInRoom As Integer
 		Dim intNumberOfValuables As Integer
 		' Matching uses the trimmed, upper-cased text, so "plugh " is treated as "PLUGH".
-		strDataMOM = txtSay.Text
-		strDataMOM = Trim(strDataMOM)
-		strDataMOM = UCase(strDataMOM)
+		strWord = txtSay.Text
+		strWord = Trim(strWord)
+		strWord = UCase(strWord)
 		' The echo is appended first, so every reply below follows it, except PHILOS in room 15,
 		' which replaces it.
-		pstrResponse = pstrResponse & "[SAY " & strDataMOM & "]" & Chr(13) & Chr(10)
-        Select Case strDataMOM
+		pstrResponse = pstrResponse & "[SAY " & strWord & "]" & Chr(13) & Chr(10)
+        Select Case strWord
             Case "PLUGH"
                 '=========================================================================================
                 'Secret Magic Word No.1
@@ -47,8 +47,8 @@ Public Class frmSay
                 pstrResponse = pstrResponse & "You mentioned the magic word:'PLUGH'..." & Chr(13) & Chr(10)
                 ' The path is relative to the current directory. The sound plays even when nothing
                 ' else happens.
-                Dim soomum As New SoundPlayer(".\WAV-GENERAL\1.WAV")
-                soomum.PlaySound()
+                Dim sndSound As New SoundPlayer(".\WAV-GENERAL\1.WAV")
+                sndSound.PlaySound()
 
                 Select Case paintPlayer(2)
                     Case 15
@@ -70,8 +70,8 @@ Public Class frmSay
                 '=========================================================================================
                 pstrResponse = pstrResponse & "You mentioned the magic word:'XYZY'..." & Chr(13) & Chr(10)
 
-                Dim soomum3 As New SoundPlayer(".\WAV-GENERAL\3.WAV")
-                soomum3.PlaySound()
+                Dim sndSound3 As New SoundPlayer(".\WAV-GENERAL\3.WAV")
+                sndSound3.PlaySound()
 
                 Select Case paintPlayer(2)
                     Case 15, 34
@@ -98,8 +98,8 @@ Public Class frmSay
                 '=========================================================================================
                 pstrResponse = pstrResponse & "You mentioned the magic word:'PLOVER'..." & Chr(13) & Chr(10)
 
-                Dim soomum2 As New SoundPlayer(".\WAV-GENERAL\2.WAV")
-                soomum2.PlaySound()
+                Dim sndSound2 As New SoundPlayer(".\WAV-GENERAL\2.WAV")
+                sndSound2.PlaySound()
 
                 Select Case paintPlayer(2)
                     Case 9
@@ -119,8 +119,8 @@ Public Class frmSay
                 '=========================================================================================
                 pstrResponse = pstrResponse & "You mentioned the magic word:'FEE FIE FOE FOO'..." & Chr(13) & Chr(10)
 
-                Dim soomum4 As New SoundPlayer(".\WAV-GENERAL\4.WAV")
-                soomum4.PlaySound()
+                Dim sndSound4 As New SoundPlayer(".\WAV-GENERAL\4.WAV")
+                sndSound4.PlaySound()
 
                 ' paintSpecial(3) goes from 0 to 1 once, so the eggs and points come only once.
                 ' Any other value adds nothing but the sound.
@@ -134,18 +134,18 @@ Public Class frmSay
                         '=============================================
                         'Adding a nest of golden eggs to the room...
                         '=============================================
-                        Dim r1 As New frmMain
-                        r1.ADDITEM(23)
+                        Dim objMain As New frmMain
+                        objMain.ADDITEM(23)
                         paintPlayer(4) = paintPlayer(4) + 1
                         paintPlayer(3) = paintPlayer(3) + 50
                     Else
                         pstrResponse = pstrResponse & "You heard some faint noice in the distance room." & Chr(13) & Chr(10)
                         paintSpecial(3) = 1
-                        Dim r1 As New frmMain
+                        Dim objMain As New frmMain
                         '=============================================
                         'Adding a nest of golden eggs to the room...
                         '=============================================
-                        r1.ADDITEM(23)
+                        objMain.ADDITEM(23)
                         paintPlayer(4) = paintPlayer(4) + 1
                         paintPlayer(3) = paintPlayer(3) + 50
                     End If
@@ -156,13 +156,13 @@ Public Class frmSay
                 '=========================================================================================
                 pstrResponse = pstrResponse & "You mentioned the magic word:'PHILOS'..." & Chr(13) & Chr(10)
 
-                Dim soomum5 As New SoundPlayer(".\WAV-GENERAL\5.WAV")
-                soomum5.PlaySound()
+                Dim sndSound5 As New SoundPlayer(".\WAV-GENERAL\5.WAV")
+                sndSound5.PlaySound()
 
                 ' This always counts room 15's 30 item slots, wherever the player stands. A slot
                 ' of 0 is empty.
-                For lonCount = 1 To 30
-                    Select Case paintRoomItem(1, 15, lonCount)
+                For intCount = 1 To 30
+                    Select Case paintRoomItem(1, 15, intCount)
                         Case 7, 8, 9, 10, 13, 14, 15, 16, 17, 19, 20, 21, 22, 23, 24, 25, 27, 30, 31, 33
                             intNumberOfValuables += 1
                         Case 0
