@@ -19,51 +19,51 @@ Partial Public Class frmMain
                 rtxtEvent.Text &= "[" & lblOpt3.Text & "]" & vbNewLine
         End Select
         ' **Add here anything the player does, depending on which room they are in**
-        Select Case paintPlayer(1) 'Which building?
+        Select Case paintPlayer(1) 'Which level?
             '/////////////////////////////
-            '//Casino Room Options    //
+            '//Level 1 Room Options   //
             '/////////////////////////////
             Case 1
-                ' The room table maps building, room and the chosen button to an event code. The
+                ' The room table maps level, room and the chosen button to an event code. The
                 ' cases below act on that code, not on the button number.
                 Select Case paintRoomOption(paintPlayer(1), paintPlayer(2), pintOption)
-                    Case 1 'Self Service Machine
+                    Case 1 'Climb toward the daylight
                         ' Every move sets paintPlayer(2) and pblnNewRoom together. Keep them
                         ' paired when adding a destination.
                         paintPlayer(2) = 43
                         pblnNewRoom = True
-                    Case 2 '2100 Platform
+                    Case 2 'Go back to the misty fissure
                         paintPlayer(2) = 4
                         pblnNewRoom = True
-                    Case 3 'Roulette Wheel
+                    Case 3 'Crawl into the snake's hole
                         paintPlayer(2) = 37
                         pblnNewRoom = True
-                    Case 4 'Entrance
+                    Case 4 'Try to climb the dome
                         ' No room change here, so the player stays put and only the hint is shown.
                         rtxtEvent.Text &= "The dome is unclimbable."
                         rtxtEvent.Text &= "Perhaps mentioning some magic word somewhere would enable you to climb up?" & vbNewLine
-                    Case 5 'Mousehole
+                    Case 5 'Squeeze through the mousehole
                         paintPlayer(2) = 31
                         pblnNewRoom = True
-                    Case 6 'Waiting Room
+                    Case 6 'Go to the dusty hall
                         paintPlayer(2) = 21
                         pblnNewRoom = True
-                    Case 7 'Spinning Wheel
+                    Case 7 'Crawl back to the tight passage
                         paintPlayer(2) = 18
                         pblnNewRoom = True
-                    Case 8 'Changing Rooms
+                    Case 8 'Squeeze into the alcove
                         paintPlayer(2) = 3
                         pblnNewRoom = True
-                    Case 9 'Exit
+                    Case 9 'Crawl to the tight passage
                         paintPlayer(2) = 18
                         pblnNewRoom = True
-                    Case 10 'Car Park
+                    Case 10 'Walk to the dusty corridor
                         paintPlayer(2) = 11
                         pblnNewRoom = True
-                    Case 11 'Main Doors
+                    Case 11 'Climb the steep passage
                         paintPlayer(2) = 16
                         pblnNewRoom = True
-                    Case 12 'Giant Clam
+                    Case 12 'Open the clam
                         Dim blnOpened As Boolean = False
                         For i As Integer = 1 To 7
                             ' paintSpecial(7) must still be 0. Setting it to 1 below means the
@@ -105,28 +105,28 @@ Partial Public Class frmMain
                         Else
                             rtxtEvent.Text &= "You could not open the clam!" & vbNewLine
                         End If
-                    Case 13 'Slot Machine
+                    Case 13 'Crawl into the shell room
                         paintPlayer(2) = 6
                         pblnNewRoom = True
-                    Case 14 'Toilets
+                    Case 14 'Slide down the sloping crack
                         paintPlayer(2) = 12
                         pblnNewRoom = True
-                    Case 15 'Pub
+                    Case 15 'Climb up to the shell room
                         paintPlayer(2) = 6
                         pblnNewRoom = True
-                    Case 16 '2000 Platform
+                    Case 16 'Walk to the dusty corridor
                         paintPlayer(2) = 11
                         pblnNewRoom = True
-                    Case 17 'Other Room
+                    Case 17 'Follow the draught
                         paintPlayer(2) = 17
                         pblnNewRoom = True
-                    Case 18 'Corridor
+                    Case 18 'Go to the crossroads
                         paintPlayer(2) = 22
                         pblnNewRoom = True
-                    Case 19 'Dragon Cave
+                    Case 19 'Drop into the west pit
                         paintPlayer(2) = 90
                         pblnNewRoom = True
-                    Case 20 'Pot of Oil
+                    Case 20 'Fill a bottle with oil
                         Dim oilbottle As Integer = 0
                         ' Inventory lives in paintPlayer(20) to paintPlayer(30). Only the first
                         ' empty bottle (item 5) found is filled.
@@ -143,23 +143,23 @@ Partial Public Class frmMain
                             ' The empty bottle becomes the oil-filled bottle, item 28.
                             paintPlayer(oilbottle) = 28
                         End If
-                    Case 21 'Fork in road
+                    Case 21 'Go to the plant room
                         paintPlayer(2) = 24
                         pblnNewRoom = True
-                    Case 22 'Bed of Flowers
+                    Case 22 'Slide down the chute
                         paintPlayer(2) = 65
                         pblnNewRoom = True
-                    Case 23 'Twisting Passage
+                    Case 23 'Enter the twisting passage
                         paintPlayer(2) = 89
                         pblnNewRoom = True
-                    Case 24 'Tall Pine Tree
+                    Case 24 'Climb the beanstalk
                         rtxtEvent.Text &= "You clamber up the plant and scurry through the hole at the top." & vbNewLine
                         paintPlayer(2) = 123
                         pblnNewRoom = True
-                    Case 25 '2-Way Hole in the Wall
+                    Case 25 'Walk to the tall canyon
                         paintPlayer(2) = 35
                         pblnNewRoom = True
-                    Case 26 'Pebbled Pool
+                    Case 26 'Fill a bottle with water
                         Dim waterbottle As Integer = 0
                         For k As Integer = 20 To 30
                             If paintPlayer(k) = 5 Then
@@ -174,7 +174,7 @@ Partial Public Class frmMain
                             ' The empty bottle becomes the water-filled bottle, item 4.
                             paintPlayer(waterbottle) = 4
                         End If
-                    Case 27 'Boulder
+                    Case 27 'Attack the dragon
                         rtxtEvent.Text &= "You killed a dragon with your bare hands. Unbelievable, eh!"
 
                         Dim sndPunch As New SoundPlayer(".\WAV-GENERAL\punch.wav")
@@ -192,45 +192,45 @@ Partial Public Class frmMain
                         ' afterwards.
                         paintRoomOption(1, 77, 1) = 0  'Remove from event options
 
-                        Call ADDITEM(14) 'Add one sword to inventory
-                    Case 28 'Dripping Rock Shower
+                        Call ADDITEM(14) 'Add the persian rug to the room
+                    Case 28 'Go to the dripping room
                         paintPlayer(2) = 52
                         pblnNewRoom = True
-                    Case 29 '2-Way Hole
+                    Case 29 'Climb down the shaft
                         paintPlayer(2) = 125
                         pblnNewRoom = True
-                    Case 30 '4-Way Hole
+                    Case 30 'Climb up the long shaft
                         paintPlayer(2) = 34
                         pblnNewRoom = True
-                    Case 31 'Spiral Staircase
+                    Case 31 'Climb the spiral staircase
                         paintPlayer(2) = 33
                         pblnNewRoom = True
-                    Case 32 'Loft
+                    Case 32 'Take the low tunnel
                         paintPlayer(2) = 94
                         pblnNewRoom = True
                     Case 33
-                    Case 34 '2-Way Hole
+                    Case 34 'Climb down the shaft
                         paintPlayer(2) = 125
                         pblnNewRoom = True
-                    Case 35 'Sea of Mist
+                    Case 35 'Climb down through the grate
                         paintPlayer(2) = 114
                         pblnNewRoom = True
-                    Case 36 'Trailer
+                    Case 36 'Climb up through the grate
                         paintPlayer(2) = 50
                         pblnNewRoom = True
-                    Case 37 'Spiky Plant
+                    Case 37 'Pull up the plant
                         rtxtEvent.Text &= "The plant has exceptionally deep roots and cannot be pulled free." & vbNewLine
-                    Case 38 'Narrow Stairs
+                    Case 38 'Climb the narrow stairs
                         paintPlayer(2) = 15
                         pblnNewRoom = True
-                    Case 39 'Magic Word
+                    Case 39 'Listen to the echo
                         rtxtEvent.Text &= "You hear a hollow voice:'Plugh...'" & vbNewLine
-                    Case 40 'Mineral Water
+                    Case 40 'Drink from the stream
                         rtxtEvent.Text &= "The cold water tastes strongly of minerals, but it is not unpleasant." & vbNewLine
                 End Select
 
             '///////////////////////////////////////
-            '// Top Floor Corridor Room Options //
+            '// Level 2 Room Options            //
             '///////////////////////////////////////
             Case 2
                 Select Case paintRoomOption(paintPlayer(1), paintPlayer(2), pintOption)

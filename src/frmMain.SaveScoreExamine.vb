@@ -42,12 +42,12 @@ Partial Public Class frmMain
             TextBox1.Text = TextBox1.Text & "(" & intLevel & "," & intRoom & ") #" & paintSouth(intLevel, intRoom) & Chr(13) & Chr(10)
             TextBox1.Text = TextBox1.Text & "(" & intLevel & "," & intRoom & ") #" & paintEast(intLevel, intRoom) & Chr(13) & Chr(10)
             TextBox1.Text = TextBox1.Text & "(" & intLevel & "," & intRoom & ") #" & paintWest(intLevel, intRoom) & Chr(13) & Chr(10)
-            If intRoom <> 15 Then 'for all rooms except the gym (due to number of old strength moves)
+            If intRoom <> 15 Then 'for all rooms except the brick house, which holds 30 items
                 For j = 1 To 7 'ITEMS
                     TextBox1.Text = TextBox1.Text & "(" & intLevel & "," & intRoom & ") #" & paintRoomItem(intLevel, intRoom, j) & Chr(13) & Chr(10)
                 Next
             Else
-                For j = 1 To 30 'gym
+                For j = 1 To 30 'brick house
                     TextBox1.Text = TextBox1.Text & "(" & intLevel & "," & intRoom & ") #" & paintRoomItem(intLevel, intRoom, j) & Chr(13) & Chr(10)
                 Next
             End If
@@ -337,8 +337,8 @@ Partial Public Class frmMain
             End If
         Next counter2
 
-        ' The four exits are always listed, even after the loops stop early. The gym can reach 4 +
-        ' 30 + 4 = 38 entries.
+        ' The four exits are always listed, even after the loops stop early. The brick house can
+        ' reach 4 + 30 + 4 = 38 entries.
         lstExamine.Items.Add("NORTH:" & pastrDirection(paintNorth(paintPlayer(1), paintPlayer(2))))
         max += 1 'next open spaces
         pastrListExam(max) = pastrDirectExam(paintNorth(paintPlayer(1), paintPlayer(2)))

@@ -358,8 +358,8 @@ Partial Public Class frmMain
                     blnRemoveItem = True
                     ADDITEM(29)
                 End If
-            Case 32 'Quartz Rod
-                'Use Quartz Rod to "build" a crystal bridge over a fissure at (1,32)
+            Case 32 'Silver Rod
+                'Use Silver Rod to "build" a crystal bridge over a fissure at (1,32)
                 If paintPlayer(1) = 1 AndAlso paintPlayer(2) = 32 AndAlso paintWest(1, 32) = 4 Then
                     ' The check for paintWest(1, 32) = 4 makes the bridge a one-time change to 55.
                     rtxtEvent.Text &= "[WAVE THE ROD]" & vbCrLf
@@ -367,18 +367,18 @@ Partial Public Class frmMain
                     paintWest(1, 32) = 55
                     paintPlayer(3) += 50
                     paintPlayer(4) += 1
-                ElseIf paintPlayer(2) <> 83 AndAlso paintPlayer(2) <> 71 Then 'Using Quartz Rod in other places
+                ElseIf paintPlayer(2) <> 83 AndAlso paintPlayer(2) <> 71 Then 'Using Silver Rod in other places
                     rtxtEvent.Text &= "[WAVE THE ROD]" & vbCrLf
                     rtxtEvent.Text &= "Nothing happened. You are merely creating some wind..." & vbCrLf
                 End If
 
                 'PROGRAMMING TRAP (PART 2)
-                'Using Quartz Rod on the Troll
+                'Using Silver Rod on the Troll
                 If paintPlayer(1) = 1 AndAlso paintPlayer(2) = 83 AndAlso paintSpecial(4) = 0 Then
                     rtxtEvent.Text &= "'I am not interested in anything made of silver!' says Troll" & vbCrLf
                 End If
 
-                'Using Quartz Rod on the Troll while getting the golden eggs from the Troll
+                'Using Silver Rod on the Troll while getting the golden eggs from the Troll
                 If paintPlayer(1) = 1 AndAlso paintPlayer(2) = 71 AndAlso paintSpecial(4) = 1 Then
                     rtxtEvent.Text &= "He is not interested in your treasure at all!" & vbCrLf
                 End If
