@@ -292,7 +292,7 @@ Partial Public Class frmMain
 
     End Sub
 
-#Region " SECTION 1A: MAIN FORM MENU "
+#Region " MAIN FORM MENU "
 
     Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
         EXITMAIN()
@@ -357,7 +357,7 @@ Partial Public Class frmMain
 
 #End Region
 
-#Region " SECTION 2: ROOM MOVEMENT BUTTONS "
+#Region " ROOM MOVEMENT BUTTONS "
 
     Private Sub btnNorth_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNorth.Click
         ' pintMove is raised after the call whatever happened, so blocked attempts and the room-20
