@@ -1,10 +1,6 @@
-Imports System.Windows.Forms
 Imports System.Text
 Imports System.IO
-Imports System.Drawing
-Imports System.Drawing.Bitmap
 Imports System.Data.OleDb
-Imports System.Math
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
