@@ -1,10 +1,6 @@
 Partial Public Class frmMain
   Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
   '////////////////////////////////////////////////////////////////////////
   Public Sub UPDATEDISPLAY()
 

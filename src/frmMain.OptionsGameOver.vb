@@ -1,9 +1,6 @@
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-#End Region
     Public Sub OPTIONRESPONSE()
         ' Allows user to select option, and proceeds accordingly
         Dim sndClick As New SoundPlayer(".\WAV-GENERAL\Clickopt.WAV")

@@ -6,8 +6,6 @@ Imports System.Text
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
     Private Sub btnSaveGame_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveGame.Click
         Dim intAnswer As Integer = MessageBox.Show("Saving Current Game? (will overwrite any existing file)", "Confirmation Needed...", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
         If intAnswer = vbNo Then 'cancel
@@ -386,5 +384,4 @@ Partial Public Class frmMain
         pintOption = 5
         OPTIONRESPONSE()
     End Sub
-#End Region
 End Class
